@@ -1,0 +1,158 @@
+' One test a job of the program, through the handlers Form1 wires to them.
+Public Class JobTests
+    Private Const Cat As String = "吾輩は猫である名前はまだない"
+    Private Const Nowhere As String = "どこで生まれたかとんと見当がつかぬ"
+
+    <Fact>
+    Public Sub StartShowsTodaysAnalysisNameTheEnginesAndTheTabTexts()
+        Dim form As Form1 = Started()
+        Assert.Equal("analysis" & Date.Today.ToString("yyyyMMdd"), form.TextBox1.Text)
+        Assert.Equal({"yahoo", "livedoor", "excite"}, form.CB_engine.Items.Cast(Of String)())
+        Assert.Equal("yahoo", form.CB_engine.Text)
+        Assert.Equal({"実行モード", "設定", "概要", "お知らせ"}, From tab As TabPage In form.TabControl1.TabPages Select tab.Text)
+        Assert.Contains("概要", form.Label9.Text)
+        Assert.Contains("①汎用条件", form.Label10.Text)
+        Assert.NotNull(form.Icon)
+    End Sub
+
+    <Fact>
+    Public Sub DroppedFilesOfOtherKindsAreLeftOut()
+        Dim form As Form1 = Started()
+        Dim texts = Dropped(form, Written(Encoding.UTF8, "a.txt", "", "b.DOCX", "", "c.html", "", "d.xls", "", "e.htm", ""))
+        Assert.Equal({"a.txt", "b.DOCX", "c.html"}, form.ListBox1.Items.Cast(Of String)())
+        Assert.Equal({"分析できないファイルはリストには含めませんでした。"}, texts)
+        Assert.Empty(Dropped(form, Written(Encoding.UTF8, "f.pdf", "")))
+    End Sub
+
+    <Fact>
+    Public Sub RemoveTakesTheSelectedFileAndClearTakesAll()
+        Dim form As Form1 = Started()
+        Dim paths As String() = Written(Encoding.UTF8, "a.txt", "", "b.txt", "", "c.txt", "")
+        Dropped(form, paths)
+        Dim fullPaths = GetType(Form1).GetField("FullPaths", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        form.ListBox1.SelectedIndex = 1
+        Raise(form, "BtnDel_Click", form.BtnDel)
+        Assert.Equal({"a.txt", "c.txt"}, form.ListBox1.Items.Cast(Of String)())
+        Assert.Equal({paths(0), paths(2)}, CType(fullPaths.GetValue(form), ArrayList).Cast(Of String)())
+        Raise(form, "BtnClear_Click", form.BtnClear)
+        Assert.Empty(form.ListBox1.Items)
+        Assert.Empty(CType(fullPaths.GetValue(form), ArrayList))
+    End Sub
+
+    <Fact>
+    Public Sub WebSearchCountsEachSentenceOnTheEngineAndWaitsBetween()
+        Searching("前書き。" & Cat & "。", Cat & "と書いてある", "関係のない頁")
+        Dim form As Form1 = Started("web")
+        form.RBtnUtf8.Checked = True
+        Dropped(form, Written(Encoding.UTF8, "report.txt", Cat & "。" & Nowhere & "。", "page.html", "<html><body><p>" & Cat & "。</p></body></html>"))
+        Dim clock = Diagnostics.Stopwatch.StartNew()
+        Assert.Empty(Run(form))
+        Assert.True(clock.ElapsedMilliseconds >= 3 * 500, "④待機時間 between the 3 searches")
+        Dim report As String = Page("web_0.html")
+        Assert.Contains("bgcolor=""#f5b1aa""", Row(report, Cat))
+        Assert.Contains("<td>2</td>", Row(report, Cat))
+        Assert.Contains("bgcolor=""#badcad""", Row(report, Nowhere))
+        Assert.Contains("<td>0</td>", Row(report, Nowhere))
+        Assert.Contains("<td>2</td>", Row(Page("web_1.html"), Cat))
+        Assert.Contains("page.html", Page("webresult.html"))
+        Assert.Equal("Out:1", form.LbOut.Text)
+        Assert.Equal("分析完了", form.LbFile.Text)
+    End Sub
+
+    <Fact>
+    Public Sub FileComparisonListsTheSentencesThatStandInSeveralFiles()
+        Dim form As Form1 = Started("compare")
+        form.RbtnFile.Checked = True
+        form.RBtnUtf8.Checked = True
+        Dropped(form, Written(Encoding.UTF8, "one.txt", Cat & "。一つ目にだけある文です。", "two.txt", "二つ目にだけある文です。" & Cat & "。"))
+        Run(form)
+        Dim result As String = Page("compareresult.html")
+        Dim listed = Regex.Matches(result, "<tr bgcolor=""white"">.*?</tr>")
+        Assert.Equal(1, listed.Count)
+        Assert.Matches("<td>" & Cat & "</td><td>.*one\.txt.*two\.txt.*</td><td>2</td>", listed(0).Value)
+
+        Raise(form, "BtnClear_Click", form.BtnClear)
+        Dropped(form, Written(Encoding.UTF8, "one.txt", "一つ目にだけある文です。", "two.txt", "二つ目にだけある文です。"))
+        Run(form)
+        Assert.Contains("重複する文はありませんでした。", Page("compareresult.html"))
+    End Sub
+
+    <Fact>
+    Public Sub ChecksBeforeARunStopItWithAMessage()
+        Dim form As Form1 = Started("checks")
+        Assert.Equal({"ファイルを選択してください。"}, Run(form))
+        Dropped(form, Written(Encoding.UTF8, "a.txt", Cat))
+        form.TBFreq.Text = "99"
+        Assert.Equal({"汎用性の条件は100-50000の間で指定してください。"}, Run(form))
+        form.TBFreq.Text = "10000"
+        form.TBmin.Text = "16"
+        Assert.Equal({"最小文字数[単語数]は1-15の間で指定してください。"}, Run(form))
+        Environment.CurrentDirectory = NewFolder()
+        Assert.Equal({"xdoc2txt.exeがありません。再度インストールしてください。"}, Run(form))
+        Assert.False(File.Exists(Path.Combine(ProgramFolder, "html", "checksresult.html")))
+    End Sub
+
+    <Fact>
+    Public Sub SplittingOptionsCutTheTextIntoSentences()
+        Dim form As Form1 = Started("split")
+        form.CBkaigyo.Checked = True
+        form.CBetc.Checked = True
+        form.TBspliter.Text = "★"
+        form.CBspliter_file.Checked = True
+        form.LBspliter.Items.Add("・")
+        Assert.Equal({"一つ目の文です", "二つ目", "三つ目", "四つ目", "五つ目", "六つ目", "七つ目", "八つ目", "円周率は3.14です", "人口は1,000,000人です"},
+                     Sentences(form, "一つ目の文です．二つ目、三つ目：四つ目" & vbCrLf & "五つ目★六つ目・七つ目？八つ目!円周率は3.14です。人口は1,000,000人です。"))
+
+        form = Started("nosplit")
+        form.CBcomma.Checked = False
+        form.CBcolon.Checked = False
+        Assert.Equal({"一つ目、二つ目：三つ目四つ目"}, Sentences(form, "一つ目、二つ目：三つ目" & vbLf & "四つ目。"))
+    End Sub
+
+    <Fact>
+    Public Sub ReplacementsAndQuotesShapeTheSentences()
+        Dim form As Form1 = Started("replace")
+        form.CBreplace.Checked = True
+        form.TBreplace1.Text = "[0-9]+"
+        form.TBreplace2.Text = "N"
+        form.CBreplace_file.Checked = True
+        form.LBreplace.Items.Add("である->だ")
+        form.CBquote.Checked = True
+        Assert.Equal({"それはN個だ", "彼は", "と言った", "本の題は"}, Sentences(form, "それは12個である。彼は「引用である」と言った。本の題は『題名』。"))
+    End Sub
+
+    <Fact>
+    Public Sub CancelStopsARunningAnalysis()
+        Searching(Cat)
+        Dim form As Form1 = Started("cancel")
+        form.RBtnUtf8.Checked = True
+        form.WaitSpan.Value = 1
+        Dim sentences As String = String.Join("。", Enumerable.Range(1, 5).Select(Function(i) i & "番目の文はここにあります")) & "。"
+        Dropped(form, Written(Encoding.UTF8, "a.txt", sentences, "b.txt", sentences))
+        Dim cancel As New Timer With {.Interval = 1500}
+        AddHandler cancel.Tick, Sub()
+                                    cancel.Stop()
+                                    Raise(form, "BtnCancel_Click", form.BtnCancel)
+                                End Sub
+        cancel.Start()
+        Assert.Equal({"処理を中止しました。"}, Run(form))
+        Assert.Equal("分析はユーザーによって中止されました。", form.LbFile.Text)
+        Assert.DoesNotContain("5番目の文", Page("cancel_0.html"))
+        Assert.False(File.Exists(Path.Combine(ProgramFolder, "html", "cancel_1.html")))
+        Assert.False(form.BtnCancel.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub TickedDeletionRemovesTheTextFolderAfterTheNextRun()
+        Dim form As Form1 = Started("delete")
+        Assert.Single(Messages(Sub() form.CBdel.Checked = True, DialogResult.No))
+        Assert.False(form.CBdel.Checked)
+        Messages(Sub() form.CBdel.Checked = True, DialogResult.Yes)
+        Assert.True(form.CBdel.Checked)
+        form.RbtnFile.Checked = True
+        Dropped(form, Written(Encoding.UTF8, "a.html", "<p>" & Cat & "。</p>"))
+        Run(form)
+        Assert.False(Directory.Exists(Path.Combine(ProgramFolder, "txt")))
+        Assert.True(File.Exists(Path.Combine(ProgramFolder, "html", "deleteresult.html")))
+    End Sub
+End Class
