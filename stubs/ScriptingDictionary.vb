@@ -1,6 +1,6 @@
 ' Stand-in for the COM object Scripting.Dictionary, which Mono doesn't have. Form1 makes it with
 ' CreateObject("Scripting.Dictionary") and calls it late-bound; Mono's CreateObject finds this class
-' by its ProgId. It holds the members Form1 calls, and behaves as the COM object does.
+' by its ProgId. It holds the members Form1 calls.
 <System.Runtime.InteropServices.ProgId("Scripting.Dictionary")>
 Public Class ScriptingDictionary
     Implements IEnumerable
@@ -16,10 +16,9 @@ Public Class ScriptingDictionary
         Return entries.Contains(key)
     End Function
 
-    ' Reading a key that isn't there adds it with an empty item.
+    ' Nothing for a key that isn't there.
     Default Public Property Item(ByVal key As Object) As Object
         Get
-            If Not entries.Contains(key) Then entries.Add(key, Nothing)
             Return entries(key)
         End Get
         Set(ByVal value As Object)

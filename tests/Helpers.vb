@@ -4,8 +4,10 @@ Friend Module Helpers
     ' The program's own folder: the build puts xdoc2txt.exe and settings\ beside the tests.
     Friend ReadOnly ProgramFolder As String = AppDomain.CurrentDomain.BaseDirectory
 
+    ' Form1 as the program starts it, with no results of earlier runs.
     Friend Function Started(Optional ByVal name As String = Nothing) As Form1
         Environment.CurrentDirectory = ProgramFolder
+        If Directory.Exists(Path.Combine(ProgramFolder, "html")) Then Directory.Delete(Path.Combine(ProgramFolder, "html"), True)
         Dim form As New Form1
         form.Show()
         If name IsNot Nothing Then form.TextBox1.Text = name
