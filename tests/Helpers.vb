@@ -1,6 +1,9 @@
 ' What the tests share: Form1 started in the program's folder, files to analyse, the handlers reached as
 ' their events reach them, the message boxes a step shows, and the search stand-in over pages.
 Friend Module Helpers
+    Friend Const Cat As String = "吾輩は猫である名前はまだない"
+    Friend Const Nowhere As String = "どこで生まれたかとんと見当がつかぬ"
+
     ' The program's own folder: the build puts xdoc2txt.exe and settings\ beside the tests.
     Friend ReadOnly ProgramFolder As String = AppDomain.CurrentDomain.BaseDirectory
 
@@ -68,6 +71,14 @@ Friend Module Helpers
         Return File.ReadAllText(Path.Combine(ProgramFolder, "html", name))
     End Function
 
+    ' Runs a file comparison of the files; gives its result page.
+    Friend Function Compared(ByVal form As Form1, ByVal paths As String()) As String
+        form.RbtnFile.Checked = True
+        Dropped(form, paths)
+        Run(form)
+        Return Page(form.TextBox1.Text & "result.html")
+    End Function
+
     ' The row of a per-file page for a sentence.
     Friend Function Row(ByVal page As String, ByVal sentence As String) As String
         Return Regex.Match(page, "<tr[^>]*><td>\d+</td><td>(<a [^>]*>)?" & Regex.Escape(sentence) & "(</a>)?[^<]*</td>.*?</tr>").Value
@@ -76,11 +87,8 @@ Friend Module Helpers
     ' The sentences, of one character or more, that a file comparison of two files, each with this text, lists.
     Friend Function Sentences(ByVal form As Form1, ByVal text As String) As List(Of String)
         form.TBmin.Text = "1"
-        Dropped(form, Written(Encoding.UTF8, "one.txt", text, "two.txt", text))
-        form.RbtnFile.Checked = True
         form.RBtnUtf8.Checked = True
-        Run(form)
-        Return (From listed As Match In Regex.Matches(Page(form.TextBox1.Text & "result.html"), "<tr bgcolor=""white""><td>\d+</td><td>(.*?)</td>")
+        Return (From listed As Match In Regex.Matches(Compared(form, Written(Encoding.UTF8, "one.txt", text, "two.txt", text)), "<tr bgcolor=""white""><td>\d+</td><td>(.*?)</td>")
                 Select Web.HttpUtility.HtmlDecode(listed.Groups(1).Value)).ToList()
     End Function
 

@@ -1,8 +1,5 @@
 ' One test a job of the program, through the handlers Form1 wires to them.
 Public Class JobTests
-    Private Const Cat As String = "吾輩は猫である名前はまだない"
-    Private Const Nowhere As String = "どこで生まれたかとんと見当がつかぬ"
-
     <Fact>
     Public Sub StartShowsTodaysAnalysisNameTheEnginesAndTheTabTexts()
         Dim form As Form1 = Started()
@@ -62,19 +59,13 @@ Public Class JobTests
     <Fact>
     Public Sub FileComparisonListsTheSentencesThatStandInSeveralFiles()
         Dim form As Form1 = Started("compare")
-        form.RbtnFile.Checked = True
         form.RBtnUtf8.Checked = True
-        Dropped(form, Written(Encoding.UTF8, "one.txt", Cat & "。一つ目にだけある文です。", "two.txt", "二つ目にだけある文です。" & Cat & "。"))
-        Run(form)
-        Dim result As String = Page("compareresult.html")
-        Dim listed = Regex.Matches(result, "<tr bgcolor=""white"">.*?</tr>")
+        Dim listed = Regex.Matches(Compared(form, Written(Encoding.UTF8, "one.txt", Cat & "。一つ目にだけある文です。", "two.txt", "二つ目にだけある文です。" & Cat & "。")), "<tr bgcolor=""white"">.*?</tr>")
         Assert.Equal(1, listed.Count)
         Assert.Matches("<td>" & Cat & "</td><td>.*one\.txt.*two\.txt.*</td><td>2</td>", listed(0).Value)
 
         Raise(form, "BtnClear_Click", form.BtnClear)
-        Dropped(form, Written(Encoding.UTF8, "one.txt", "一つ目にだけある文です。", "two.txt", "二つ目にだけある文です。"))
-        Run(form)
-        Assert.Contains("重複する文はありませんでした。", Page("compareresult.html"))
+        Assert.Contains("重複する文はありませんでした。", Compared(form, Written(Encoding.UTF8, "one.txt", "一つ目にだけある文です。", "two.txt", "二つ目にだけある文です。")))
     End Sub
 
     <Fact>
@@ -149,10 +140,7 @@ Public Class JobTests
         Assert.False(form.CBdel.Checked)
         Messages(Sub() form.CBdel.Checked = True, DialogResult.Yes)
         Assert.True(form.CBdel.Checked)
-        form.RbtnFile.Checked = True
-        Dropped(form, Written(Encoding.UTF8, "a.html", "<p>" & Cat & "。</p>"))
-        Run(form)
+        Assert.Contains(Cat, Compared(form, Written(Encoding.UTF8, "a.html", "<p>" & Cat & "。</p>", "b.html", "<p>" & Cat & "。</p>")))
         Assert.False(Directory.Exists(Path.Combine(ProgramFolder, "txt")))
-        Assert.True(File.Exists(Path.Combine(ProgramFolder, "html", "deleteresult.html")))
     End Sub
 End Class

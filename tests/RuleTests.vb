@@ -1,8 +1,5 @@
 ' The rules that the analyses rest on: the counts and colours of the pages, the engines' answers, the encodings.
 Public Class RuleTests
-    Private Const Cat As String = "吾輩は猫である名前はまだない"
-    Private Const Nowhere As String = "どこで生まれたかとんと見当がつかぬ"
-
     <Fact>
     Public Sub PerFilePageColoursEachSentenceByItsHitsAndNotesTheOnesNotSearched()
         Const Common As String = "ありがとうございました皆さん"
@@ -57,27 +54,19 @@ Public Class RuleTests
     <Fact>
     Public Sub TextFilesAreReadInTheChosenEncodingAndConvertedFilesAsUtf8()
         Dim form As Form1 = Started("sjis")
-        form.RbtnFile.Checked = True
         Dropped(form, Written(Encoding.GetEncoding("shift_jis"), "sjis.txt", Cat & "。"))
-        Dropped(form, Written(Encoding.UTF8, "utf8.html", "<p>" & Cat & "。</p>"))
-        Run(form)
-        Assert.Matches("<td>" & Cat & "</td><td>.*sjis\.txt.*utf8\.html.*</td><td>2</td>", Page("sjisresult.html"))
+        Assert.Matches("<td>" & Cat & "</td><td>.*sjis\.txt.*utf8\.html.*</td><td>2</td>", Compared(form, Written(Encoding.UTF8, "utf8.html", "<p>" & Cat & "。</p>")))
 
         form = Started("utf8")
-        form.RbtnFile.Checked = True
         form.RBtnUtf8.Checked = True
-        Dropped(form, Written(Encoding.UTF8, "utf8.txt", Cat & "。", "utf8.html", "<p>" & Cat & "。</p>"))
-        Run(form)
-        Assert.Matches("<td>" & Cat & "</td><td>.*utf8\.txt.*utf8\.html.*</td><td>2</td>", Page("utf8result.html"))
+        Assert.Matches("<td>" & Cat & "</td><td>.*utf8\.txt.*utf8\.html.*</td><td>2</td>", Compared(form, Written(Encoding.UTF8, "utf8.txt", Cat & "。", "utf8.html", "<p>" & Cat & "。</p>")))
     End Sub
 
     <Fact>
     Public Sub ASentenceRepeatedInOneFileCountsThatFileOnce()
         Dim form As Form1 = Started("repeated")
-        form.RbtnFile.Checked = True
         form.RBtnUtf8.Checked = True
-        Dropped(form, Written(Encoding.UTF8, "one.txt", Cat & "。", "two.txt", Cat & "。" & Cat & "。"))
-        Run(form)
-        Assert.Matches("<td>" & Cat & "</td><td>[^<]*<a [^>]*>one\.txt</a>, <a [^>]*>two\.txt</a>, </td><td>2</td>", Page("repeatedresult.html"))
+        Assert.Matches("<td>" & Cat & "</td><td>[^<]*<a [^>]*>one\.txt</a>, <a [^>]*>two\.txt</a>, </td><td>2</td>",
+                       Compared(form, Written(Encoding.UTF8, "one.txt", Cat & "。", "two.txt", Cat & "。" & Cat & "。")))
     End Sub
 End Class
