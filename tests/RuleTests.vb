@@ -59,7 +59,8 @@ Public Class RuleTests
 
         form = Started("utf8")
         form.RBtnUtf8.Checked = True
-        Assert.Matches("<td>" & Cat & "</td><td>.*utf8\.txt.*utf8\.html.*</td><td>2</td>", Compared(form, Written(Encoding.UTF8, "utf8.txt", Cat & "。", "utf8.html", "<p>" & Cat & "。</p>")))
+        Dropped(form, Written(Encoding.GetEncoding("shift_jis"), "sjis.TXT", Cat & "。"))
+        Assert.Matches("<td>" & Cat & "</td><td>.*sjis\.TXT.*utf8\.txt.*utf8\.html.*</td><td>3</td>", Compared(form, Written(Encoding.UTF8, "utf8.txt", Cat & "。", "utf8.html", "<p>" & Cat & "。</p>")))
     End Sub
 
     <Fact>

@@ -1,8 +1,9 @@
 ' Stand-in for xdoc2txt.exe, the Windows program that turns documents into text. Form1 runs it as
 ' `xdoc2txt.exe xdoc2txt -o=0 -8 "<file>"` and reads UTF-8 text from its standard output. Words that
 ' aren't an existing file are passed over. .docx and .odt: the paragraphs of the document XML inside the
-' zip; .html: the text without tags; .pdf and .doc are handed on to Debian's pdftotext and catdoc;
-' .jtd has no converter here: it says so on standard error and prints nothing.
+' zip; .html: the text without tags; .txt: the text, read as UTF-8 when its bytes are valid UTF-8 and as
+' S-JIS otherwise; .pdf and .doc are handed on to Debian's pdftotext and catdoc; .jtd has no converter
+' here: it says so on standard error and prints nothing.
 Module Xdoc2txt
     Sub Main(ByVal args As String())
         Dim output As System.IO.Stream = Console.OpenStandardOutput()
@@ -25,6 +26,12 @@ Module Xdoc2txt
                 Dim html As String = System.IO.File.ReadAllText(path)
                 html = System.Text.RegularExpressions.Regex.Replace(html, "<(script|style)[\s\S]*?</\1>|<[^>]*>", "", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 Return System.Web.HttpUtility.HtmlDecode(html)
+            Case ".txt"
+                Try
+                    Return System.IO.File.ReadAllText(path, New System.Text.UTF8Encoding(False, True))
+                Catch ex As System.Text.DecoderFallbackException
+                    Return System.IO.File.ReadAllText(path, System.Text.Encoding.GetEncoding("shift_jis"))
+                End Try
             Case ".pdf"
                 Return Run("pdftotext", "-enc UTF-8 """ & path & """ -")
             Case ".doc"
