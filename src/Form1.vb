@@ -6,7 +6,7 @@ Imports System.IO
 Public Class Form1
     Private FullPaths As New ArrayList
     Private FileNames As New ArrayList
-    Public Declare Function timeGetTime Lib "winmm.dll" () As Long
+    Public Declare Function timeGetTime Lib "winmm.dll" () As UInteger
     Private canceled As Boolean = False
     Private Sub Wait(ByVal waittime As Long)
         Dim bgntime As Long = timeGetTime()
@@ -389,7 +389,7 @@ Public Class Form1
                 End If
                 Application.DoEvents()
 
-                If canceled = True Then
+                If canceled = True Or IE5 = True Then
                     Exit For
                 Else
                 End If
@@ -476,7 +476,7 @@ Public Class Form1
                                 objHttp = Nothing
 
 
-                                If MainBody.IndexOf("ページは現在表示できません") >= 0 Then
+                                If MainBody.IndexOf("ページは現在表示できません") >= 0 Or (MainBody.IndexOf(NohitString) < 0 And MainBody.IndexOf(ResultStart) < 0) Then
                                     IE5 = True
                                     MsgBox("検索エンジンから結果を取得できません。時間をおいて実行するか「設定」タブから検索エンジンを変更してください。")
 
@@ -527,12 +527,12 @@ Public Class Form1
                                 FreqInt = cc.Length
                             End If
 
-                            If Garbage.exists(cc) And Garbage.Item(cc).contains(FileNames(count)) = False And FreqInt >= TBmin.Text Then
+                            If Garbage.exists(cc) AndAlso Garbage.Item(cc).contains(FullPaths(count)) = False And FreqInt >= TBmin.Text Then
 
 
                                 Garbage.Item(cc) = Garbage.Item(cc) & "<a href=""file:///" & FullPaths(count) & """ target=""_blank"">" & FileNames(count) & "</a>, "
                             ElseIf FreqInt >= TBmin.Text Then
-                                Garbage.Add(cc, "<a href=""" & FullPaths(count) & """ target=""_blank"">" & FileNames(count) & "</a>")
+                                Garbage.Add(cc, "<a href=""file:///" & FullPaths(count) & """ target=""_blank"">" & FileNames(count) & "</a>, ")
                             End If
                             loopcount = loopcount + 1
                             ProgressBar2.Value = loopcount
@@ -580,7 +580,7 @@ Public Class Form1
                 Dim fileIndex As Integer
                 For fileIndex = 0 To count - 1
 
-                    Dim ParRiskint As Integer = Int(HitPer(fileIndex) / (HitPer(fileIndex) + runningtotal(fileIndex)) * 100)
+                    Dim ParRiskint As Integer = Int(HitPer(fileIndex) / Math.Max(HitPer(fileIndex) + runningtotal(fileIndex), 1) * 100)
                     If ParRiskint > NumericUpDown1.Value Then
                         CombinedTable.Append("<tr bgcolor=""#f5b1aa""><td>" & fileIndex + 1 & "</td><td><a href=""")
                     Else

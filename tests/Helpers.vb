@@ -100,4 +100,23 @@ Friend Module Helpers
         Next
         Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:" & SearchServer.SearchServer.Start(folder) & "/")
     End Sub
+
+    ' Points the program at an engine that answers every search with this page.
+    Friend Sub Answering(ByVal page As String)
+        Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        listener.Start()
+        Dim serving As New Threading.Thread(
+            Sub()
+                Do
+                    Using client As Net.Sockets.TcpClient = listener.AcceptTcpClient(), reader As New StreamReader(client.GetStream()), writer As New StreamWriter(client.GetStream())
+                        Do Until String.IsNullOrEmpty(reader.ReadLine())
+                        Loop
+                        writer.Write("HTTP/1.0 200 OK" & vbCrLf & vbCrLf & page)
+                    End Using
+                Loop
+            End Sub)
+        serving.IsBackground = True
+        serving.Start()
+        Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:" & CType(listener.LocalEndpoint, Net.IPEndPoint).Port & "/")
+    End Sub
 End Module

@@ -54,6 +54,16 @@ Public Class JobTests
         Assert.Contains("page.html", Page("webresult.html"))
         Assert.Equal("Out:1", form.LbOut.Text)
         Assert.Equal("分析完了", form.LbFile.Text)
+
+        ' An answer with no count (a changed page, a captcha) stops the whole run with one message and counts nothing.
+        Answering("<html><body>確認のため画像の文字を入力してください</body></html>")
+        form = Started("nocount")
+        form.RBtnUtf8.Checked = True
+        Dropped(form, Written(Encoding.UTF8, "a.txt", Cat & "。", "b.txt", Cat & "。"))
+        Assert.Equal({"検索エンジンから結果を取得できません。時間をおいて実行するか「設定」タブから検索エンジンを変更してください。"}, Run(form))
+        Assert.Equal("", Row(Page("nocount_0.html"), Cat))
+        Assert.False(File.Exists(Path.Combine(ProgramFolder, "html", "nocount_1.html")))
+        Assert.Equal("正しい結果が得られなかったため、分析を中断しました。", form.LbFile.Text)
     End Sub
 
     <Fact>
@@ -63,6 +73,10 @@ Public Class JobTests
         Dim listed = Regex.Matches(Compared(form, Written(Encoding.UTF8, "one.txt", Cat & "。一つ目にだけある文です。", "two.txt", "二つ目にだけある文です。" & Cat & "。")), "<tr bgcolor=""white"">.*?</tr>")
         Assert.Equal(1, listed.Count)
         Assert.Matches("<td>" & Cat & "</td><td>.*one\.txt.*two\.txt.*</td><td>2</td>", listed(0).Value)
+
+        Raise(form, "BtnClear_Click", form.BtnClear)
+        Dim sameNames As String() = Written(Encoding.UTF8, "report.txt", Cat & "。").Concat(Written(Encoding.UTF8, "report.txt", Cat & "。")).ToArray()
+        Assert.Matches("<td>" & Cat & "</td><td>.*report\.txt.*report\.txt.*</td><td>2</td>", Compared(form, sameNames))
 
         Raise(form, "BtnClear_Click", form.BtnClear)
         Assert.Contains("重複する文はありませんでした。", Compared(form, Written(Encoding.UTF8, "one.txt", "一つ目にだけある文です。", "two.txt", "二つ目にだけある文です。")))
