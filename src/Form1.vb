@@ -202,14 +202,14 @@ Public Class Form1
             Return
         End If
         If RbtnExact.Checked = True Then LabelWebmode.Visible = True
-        Dim runningtotal(FullPaths.Count) As Object
+        Dim OKCounts(FullPaths.Count) As Object
         Dim OComma As Integer
-        Dim HitPer(FullPaths.Count) As Object
+        Dim OutCounts(FullPaths.Count) As Object
         Dim IE5 As Boolean = False
 
         Dim count As Integer = 0
         Dim Garbage As Object
-        Dim hitcount As Integer = 0
+        Dim okcount As Integer = 0
         Dim outcount As Integer = 0
         Garbage = CreateObject("Scripting.Dictionary")
         Garbage.add("これはエラー防止のためのダミーです", "ダミーです")
@@ -257,7 +257,7 @@ Public Class Form1
 
 
             For Each targetPath As String In FullPaths
-                hitcount = 0
+                okcount = 0
                 outcount = 0
                 LbNowfile.Text = (count + 1) & "ファイル目を分析中…"
                 LbNowfile.Update()
@@ -488,8 +488,8 @@ Public Class Form1
                                 If MainBody.IndexOf(NohitString) >= 0 Then
                                     OComma = 0
                                     ResultTable.Append(TableBuilder(OComma, SearchUrl, cc, r))
-                                    hitcount = hitcount + 1
-                                    LbSafe.Text = "OK:" & hitcount
+                                    okcount = okcount + 1
+                                    LbSafe.Text = "OK:" & okcount
                                 Else
                                     buf = Split(MainBody, ResultStart)
                                     buf2 = buf(1)
@@ -558,8 +558,8 @@ Public Class Form1
                     writer.Write(ResultTable.ToString())
                     writer.Close()
 
-                    runningtotal(count) = hitcount
-                    HitPer(count) = outcount
+                    OKCounts(count) = okcount
+                    OutCounts(count) = outcount
                 Else
 
                 End If
@@ -580,8 +580,8 @@ Public Class Form1
                 Dim fileIndex As Integer
                 For fileIndex = 0 To count - 1
 
-                    Dim ParRiskint As Integer = Int(HitPer(fileIndex) / Math.Max(HitPer(fileIndex) + runningtotal(fileIndex), 1) * 100)
-                    If ParRiskint > NumericUpDown1.Value Then
+                    Dim RiskPercent As Integer = Int(OutCounts(fileIndex) / Math.Max(OutCounts(fileIndex) + OKCounts(fileIndex), 1) * 100)
+                    If RiskPercent > NumericUpDown1.Value Then
                         CombinedTable.Append("<tr bgcolor=""#f5b1aa""><td>" & fileIndex + 1 & "</td><td><a href=""")
                     Else
                         CombinedTable.Append("<tr bgcolor=""#FFFFFF""><td>" & fileIndex + 1 & "</td><td><a href=""file:///")
@@ -591,8 +591,8 @@ Public Class Form1
                     CombinedTable.Append(""" target=""_blank"">")
                     CombinedTable.Append(FileNames(fileIndex))
                     CombinedTable.Append("</a></td><td>" & File.GetCreationTime(FullPaths(fileIndex)) & "</td><td><a href=""" & FullPaths(fileIndex) & """ target=""_blank"">ファイルを開く</td><td>")
-                    CombinedTable.Append(HitPer(fileIndex))
-                    CombinedTable.Append("</td><td>" & runningtotal(fileIndex) & "</td><td>" & ParRiskint & "</td></tr>")
+                    CombinedTable.Append(OutCounts(fileIndex))
+                    CombinedTable.Append("</td><td>" & OKCounts(fileIndex) & "</td><td>" & RiskPercent & "</td></tr>")
 
                 Next fileIndex
 
