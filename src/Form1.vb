@@ -205,7 +205,7 @@ Public Class Form1
         Dim OKCounts(FullPaths.Count) As Object
         Dim OComma As Integer
         Dim OutCounts(FullPaths.Count) As Object
-        Dim IE5 As Boolean = False
+        Dim SearchFailed As Boolean = False
 
         Dim count As Integer = 0
         Dim Garbage As Object
@@ -389,7 +389,7 @@ Public Class Form1
                 End If
                 Application.DoEvents()
 
-                If canceled = True Or IE5 = True Then
+                If canceled = True Or SearchFailed = True Then
                     Exit For
                 Else
                 End If
@@ -477,7 +477,7 @@ Public Class Form1
 
 
                                 If MainBody.IndexOf("ページは現在表示できません") >= 0 Or (MainBody.IndexOf(NohitString) < 0 And MainBody.IndexOf(ResultStart) < 0) Then
-                                    IE5 = True
+                                    SearchFailed = True
                                     MsgBox("検索エンジンから結果を取得できません。時間をおいて実行するか「設定」タブから検索エンジンを変更してください。")
 
                                     Exit For
@@ -630,7 +630,7 @@ Public Class Form1
 
             Dim time As DateTime
             time = DateTime.Now
-            If IE5 = True Then
+            If SearchFailed = True Then
                 CombinedTable.Append("<br><font color=""red"" size=""+1"">正しく結果を取得できませんでした。時間をおいてリトライするか「設定タブ」から検索エンジンを変更してください。</font><br><br>")
             End If
             CombinedTable.Append("</tbody></table>" & "分析日時：" & time.ToString() & "<BR><BR>")
@@ -661,7 +661,7 @@ Public Class Form1
             LbFile.Text = "分析はユーザーによって中止されました。"
             LbNowfile.Text = ""
         Else
-            If IE5 = True Then
+            If SearchFailed = True Then
                 LbFile.Text = "正しい結果が得られなかったため、分析を中断しました。"
             Else
                 LbFile.Text = "分析完了"
