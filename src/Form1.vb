@@ -208,11 +208,11 @@ Public Class Form1
         Dim SearchFailed As Boolean = False
 
         Dim count As Integer = 0
-        Dim Garbage As Object
+        Dim SentenceFiles As Object
         Dim okcount As Integer = 0
         Dim outcount As Integer = 0
-        Garbage = CreateObject("Scripting.Dictionary")
-        Garbage.add("これはエラー防止のためのダミーです", "ダミーです")
+        SentenceFiles = CreateObject("Scripting.Dictionary")
+        SentenceFiles.add("これはエラー防止のためのダミーです", "ダミーです")
 
         '手順が多岐にわたる
         BtnExe.Enabled = False
@@ -527,12 +527,12 @@ Public Class Form1
                                 FreqInt = cc.Length
                             End If
 
-                            If Garbage.exists(cc) AndAlso Garbage.Item(cc).contains(FullPaths(count)) = False And FreqInt >= TBmin.Text Then
+                            If SentenceFiles.exists(cc) AndAlso SentenceFiles.Item(cc).contains(FullPaths(count)) = False And FreqInt >= TBmin.Text Then
 
 
-                                Garbage.Item(cc) = Garbage.Item(cc) & "<a href=""file:///" & FullPaths(count) & """ target=""_blank"">" & FileNames(count) & "</a>, "
+                                SentenceFiles.Item(cc) = SentenceFiles.Item(cc) & "<a href=""file:///" & FullPaths(count) & """ target=""_blank"">" & FileNames(count) & "</a>, "
                             ElseIf FreqInt >= TBmin.Text Then
-                                Garbage.Add(cc, "<a href=""file:///" & FullPaths(count) & """ target=""_blank"">" & FileNames(count) & "</a>, ")
+                                SentenceFiles.Add(cc, "<a href=""file:///" & FullPaths(count) & """ target=""_blank"">" & FileNames(count) & "</a>, ")
                             End If
                             loopcount = loopcount + 1
                             ProgressBar2.Value = loopcount
@@ -602,27 +602,26 @@ Public Class Form1
                 CombinedTable.Append("<body><div class=""container""><p class=""text-center""><br><h1><span class=""glyphicon glyphicon-search""></span> 剽窃チェッカー</h1><br>")
                 CombinedTable.Append("<a href=""http://www.amazon.co.jp/gp/product/4788513455/ref=as_li_ss_tl?ie=UTF8&camp=247&creative=7399&creativeASIN=4788513455&linkCode=as2&tag=YOUR_ASSOCIATE_TAG"" target=""_blank"">コピペと言われないレポートの書き方教室</a><img src=""http://ir-jp.amazon-adsystem.com/e/ir?t=YOUR_ASSOCIATE_TAG&l=as2&o=9&a=4788513455"" width=""1"" height=""1"" border=""0"" alt="""" style=""border:none !important; margin:0px !important;"" /> | <a href=""http://www.amazon.co.jp/gp/product/4121006240/ref=as_li_ss_tl?ie=UTF8&camp=247&creative=7399&creativeASIN=4121006240&linkCode=as2&tag=YOUR_ASSOCIATE_TAG"" target=""_blank"">理科系の作文技術</a><img src=""http://ir-jp.amazon-adsystem.com/e/ir?t=YOUR_ASSOCIATE_TAG&l=as2&o=9&a=4121006240"" width=""1"" height=""1"" border=""0"" alt="""" style=""border:none !important; margin:0px !important;"" /> | <a href=""http://www.amazon.co.jp/gp/product/4766409698/ref=as_li_ss_tl?ie=UTF8&camp=247&creative=7399&creativeASIN=4766409698&linkCode=as2&tag=YOUR_ASSOCIATE_TAG"" target=""_blank"">レポート・論文の書き方入門</a><img src=""http://ir-jp.amazon-adsystem.com/e/ir?t=YOUR_ASSOCIATE_TAG&l=as2&o=9&a=4766409698"" width=""1"" height=""1"" border=""0"" alt="""" style=""border:none !important; margin:0px !important;"" />")
                 CombinedTable.Append("<BR><BR><table id=""myTable"" class=""tablesorter"" border=""1"" text-align=""center""><thead><tr><th width=""10%"">No.</th><th width=""50%"">Sentence</th><th width=""30%"">ファイル</th><th width=""10%"">重複ファイル数</th></thead><tbody>")
-                Dim int2 As Integer = 1
+                Dim rowNumber As Integer = 1
 
                 Dim item As Object
-                For Each item In Garbage
-                    Dim item2 As String = item
-                    Dim Combined As String = Garbage(item)
+                For Each item In SentenceFiles
+                    Dim Combined As String = SentenceFiles(item)
 
 
-                    Dim uniteachfile() As String = Split(Combined, ",")
+                    Dim fileLinks() As String = Split(Combined, ",")
 
-                    If uniteachfile.Length > 2 Then
+                    If fileLinks.Length > 2 Then
 
-                        CombinedTable.Append("<tr bgcolor=""white""><td>" & int2 & "</td><td>" & System.Web.HttpUtility.HtmlEncode(item2) & "</td><td>" & Combined & "</td><td>" & uniteachfile.Length - 1 & "</td></tr>")
+                        CombinedTable.Append("<tr bgcolor=""white""><td>" & rowNumber & "</td><td>" & System.Web.HttpUtility.HtmlEncode(item) & "</td><td>" & Combined & "</td><td>" & fileLinks.Length - 1 & "</td></tr>")
 
-                        int2 = int2 + 1
+                        rowNumber = rowNumber + 1
 
                     End If
                 Next item
 
-                If int2 = 1 Then
-                    CombinedTable.Append("<tr bgcolor=""white""><td>" & int2 & "</td><td>重複する文はありませんでした。</td><td></td><td></td></tr>")
+                If rowNumber = 1 Then
+                    CombinedTable.Append("<tr bgcolor=""white""><td>" & rowNumber & "</td><td>重複する文はありませんでした。</td><td></td><td></td></tr>")
                 End If
 
             End If
@@ -683,7 +682,7 @@ Public Class Form1
         BtnHtml.Enabled = True
         BtnCancel.Enabled = False
         If RbtnExact.Checked = True Then LabelWebmode.Visible = False
-        Garbage = Nothing
+        SentenceFiles = Nothing
 
     End Sub
 
