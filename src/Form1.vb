@@ -203,7 +203,7 @@ Public Class Form1
         End If
         If RbtnExact.Checked = True Then LabelWebmode.Visible = True
         Dim OKCounts(FullPaths.Count) As Object
-        Dim OComma As Integer
+        Dim hits As Integer
         Dim OutCounts(FullPaths.Count) As Object
         Dim SearchFailed As Boolean = False
 
@@ -470,9 +470,6 @@ Public Class Form1
                                 End With
                                 Dim MainBody As Object = objHttp.responseText
 
-                                Dim buf() As Object
-
-                                Dim buf2 As Object
                                 objHttp = Nothing
 
 
@@ -486,26 +483,19 @@ Public Class Form1
 
 
                                 If MainBody.IndexOf(NohitString) >= 0 Then
-                                    OComma = 0
-                                    ResultTable.Append(TableBuilder(OComma, SearchUrl, cc, r))
+                                    hits = 0
+                                    ResultTable.Append(TableBuilder(hits, SearchUrl, cc, r))
                                     okcount = okcount + 1
                                     LbSafe.Text = "OK:" & okcount
                                 Else
-                                    buf = Split(MainBody, ResultStart)
-                                    buf2 = buf(1)
-                                    Dim buf3() As Object
-                                    buf3 = Split(buf2, ResultEnd)
-                                    Dim buf4 As Object
-                                    buf4 = buf3(0)
-
-                                    OComma = buf4.Replace(",", "")
+                                    hits = Split(Split(MainBody, ResultStart)(1), ResultEnd)(0).Replace(",", "")
 
 
-                                    If OComma > TBFreq.Text Then
-                                        ResultTable.Append(TableBuilder(OComma, SearchUrl, cc, r))
+                                    If hits > TBFreq.Text Then
+                                        ResultTable.Append(TableBuilder(hits, SearchUrl, cc, r))
 
                                     Else
-                                        ResultTable.Append(TableBuilder(OComma, SearchUrl, cc, r))
+                                        ResultTable.Append(TableBuilder(hits, SearchUrl, cc, r))
                                         outcount = outcount + 1
                                         LbOut.Text = "Out:" & outcount
 
@@ -686,14 +676,14 @@ Public Class Form1
 
     End Sub
 
-    Public Function TableBuilder(ByVal hit As Integer, ByVal yahoo As String, ByVal TargetSentence As String, ByVal number As Integer) As String
+    Public Function TableBuilder(ByVal hit As Integer, ByVal SearchUrl As String, ByVal TargetSentence As String, ByVal number As Integer) As String
 
         If hit = 0 Then
-            Return "<tr bgcolor=""#badcad""><td>" & number + 1 & "</td><td><a href=""" & yahoo & """ target=""_blank"">" & System.Web.HttpUtility.HtmlEncode(TargetSentence) & "</a></td><td>" & hit & "</td><td><a href=""https://www.google.com/search?q=%22" & System.Web.HttpUtility.UrlEncode(Trim(TargetSentence)) & "%22&btnG=%E6%9B%B8%E7%B1%8D%E3%81%AE%E6%A4%9C%E7%B4%A2&tbm=bks&tbo=1&hl=ja"" target=""_blank"">Google Books</td></tr>"
+            Return "<tr bgcolor=""#badcad""><td>" & number + 1 & "</td><td><a href=""" & SearchUrl & """ target=""_blank"">" & System.Web.HttpUtility.HtmlEncode(TargetSentence) & "</a></td><td>" & hit & "</td><td><a href=""https://www.google.com/search?q=%22" & System.Web.HttpUtility.UrlEncode(Trim(TargetSentence)) & "%22&btnG=%E6%9B%B8%E7%B1%8D%E3%81%AE%E6%A4%9C%E7%B4%A2&tbm=bks&tbo=1&hl=ja"" target=""_blank"">Google Books</td></tr>"
         ElseIf hit > TBFreq.Text Then
-            Return "<tr bgcolor=""#FFFFFF""><td>" & number + 1 & "</td><td><a href=""" & yahoo & """ target=""_blank"">" & System.Web.HttpUtility.HtmlEncode(TargetSentence) & "</a>（汎用的な表現）</td><td>" & hit & "</td><td><a href=""https://www.google.com/search?q=%22" & System.Web.HttpUtility.UrlEncode(Trim(TargetSentence)) & "%22&btnG=%E6%9B%B8%E7%B1%8D%E3%81%AE%E6%A4%9C%E7%B4%A2&tbm=bks&tbo=1&hl=ja"" target=""_blank"">Google Books</td></tr>"
+            Return "<tr bgcolor=""#FFFFFF""><td>" & number + 1 & "</td><td><a href=""" & SearchUrl & """ target=""_blank"">" & System.Web.HttpUtility.HtmlEncode(TargetSentence) & "</a>（汎用的な表現）</td><td>" & hit & "</td><td><a href=""https://www.google.com/search?q=%22" & System.Web.HttpUtility.UrlEncode(Trim(TargetSentence)) & "%22&btnG=%E6%9B%B8%E7%B1%8D%E3%81%AE%E6%A4%9C%E7%B4%A2&tbm=bks&tbo=1&hl=ja"" target=""_blank"">Google Books</td></tr>"
         Else
-            Return "<tr bgcolor=""#f5b1aa""><td>" & number + 1 & "</td><td><a href=""" & yahoo & """ target=""_blank"">" & System.Web.HttpUtility.HtmlEncode(TargetSentence) & "</a></td><td>" & hit & "</td><td><a href=""https://www.google.com/search?q=%22" & System.Web.HttpUtility.UrlEncode(Trim(TargetSentence)) & "%22&btnG=%E6%9B%B8%E7%B1%8D%E3%81%AE%E6%A4%9C%E7%B4%A2&tbm=bks&tbo=1&hl=ja"" target=""_blank"">Google Books</td></tr>"
+            Return "<tr bgcolor=""#f5b1aa""><td>" & number + 1 & "</td><td><a href=""" & SearchUrl & """ target=""_blank"">" & System.Web.HttpUtility.HtmlEncode(TargetSentence) & "</a></td><td>" & hit & "</td><td><a href=""https://www.google.com/search?q=%22" & System.Web.HttpUtility.UrlEncode(Trim(TargetSentence)) & "%22&btnG=%E6%9B%B8%E7%B1%8D%E3%81%AE%E6%A4%9C%E7%B4%A2&tbm=bks&tbo=1&hl=ja"" target=""_blank"">Google Books</td></tr>"
         End If
 
     End Function
