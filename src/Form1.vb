@@ -319,61 +319,58 @@ Public Class Form1
 
                 'UTF-8の場合
                 Dim reader As System.IO.StreamReader
-                Dim reader2 As System.IO.StreamReader
-
-                Dim reader3 As System.IO.StreamReader
-                Dim sCSVData As String = ""
+                Dim FileText As String = ""
 
 
                 If RBtnUtf8.Checked = True And textdone = False Then
                     reader = New System.IO.StreamReader(targetPath, System.Text.Encoding.GetEncoding("utf-8"))
                     'TXTファイルの内容をすべて読み込む
-                    sCSVData = reader.ReadToEnd()
+                    FileText = reader.ReadToEnd()
                     reader.Close()
                 ElseIf RbtnSjis.Checked = True And textdone = False Then
-                    reader2 = New System.IO.StreamReader(targetPath, System.Text.Encoding.GetEncoding("shift_jis"))
+                    reader = New System.IO.StreamReader(targetPath, System.Text.Encoding.GetEncoding("shift_jis"))
                     'TXTファイルの内容をすべて読み込む
-                    sCSVData = reader2.ReadToEnd()
-                    reader2.Close()
+                    FileText = reader.ReadToEnd()
+                    reader.Close()
                 Else
-                    reader3 = New System.IO.StreamReader(targetPath, System.Text.Encoding.GetEncoding("utf-8"))
+                    reader = New System.IO.StreamReader(targetPath, System.Text.Encoding.GetEncoding("utf-8"))
                     'TXTファイルの内容をすべて読み込む
-                    sCSVData = reader3.ReadToEnd()
-                    reader3.Close()
+                    FileText = reader.ReadToEnd()
+                    reader.Close()
                 End If
 
-                sCSVData = System.Text.RegularExpressions.Regex.Replace(sCSVData, "([0-9])\.([0-9]{1,10})", "$1【#小数点#】$2")
-                sCSVData = System.Text.RegularExpressions.Regex.Replace(sCSVData, "([0-9]{1,3}),([0-9]{3,3}),([0-9]{3,3}),([0-9]{3,3})", "$1【#桁表示#】$2【#桁表示#】$3【#桁表示#】$4")
-                sCSVData = System.Text.RegularExpressions.Regex.Replace(sCSVData, "([0-9]{1,3}),([0-9]{3,3}),([0-9]{3,3})", "$1【#桁表示#】$2【#桁表示#】$3")
-                sCSVData = System.Text.RegularExpressions.Regex.Replace(sCSVData, "([0-9]{1,3}),([0-9]{3,3})", "$1【#桁表示#】$2")
+                FileText = System.Text.RegularExpressions.Regex.Replace(FileText, "([0-9])\.([0-9]{1,10})", "$1【#小数点#】$2")
+                FileText = System.Text.RegularExpressions.Regex.Replace(FileText, "([0-9]{1,3}),([0-9]{3,3}),([0-9]{3,3}),([0-9]{3,3})", "$1【#桁表示#】$2【#桁表示#】$3【#桁表示#】$4")
+                FileText = System.Text.RegularExpressions.Regex.Replace(FileText, "([0-9]{1,3}),([0-9]{3,3}),([0-9]{3,3})", "$1【#桁表示#】$2【#桁表示#】$3")
+                FileText = System.Text.RegularExpressions.Regex.Replace(FileText, "([0-9]{1,3}),([0-9]{3,3})", "$1【#桁表示#】$2")
 
-                sCSVData = sCSVData.Replace(".", "。").Replace("．", "。").Replace("!", "。").Replace("！", "。").Replace("?", "。").Replace("？", "。")
+                FileText = FileText.Replace(".", "。").Replace("．", "。").Replace("!", "。").Replace("！", "。").Replace("?", "。").Replace("？", "。")
 
                 If CBkaigyo.Checked = True Then
-                    sCSVData = sCSVData.Replace(vbCr, "。").Replace(vbLf, "。")
+                    FileText = FileText.Replace(vbCr, "。").Replace(vbLf, "。")
                 Else
-                    sCSVData = sCSVData.Replace(vbCr, "").Replace(vbLf, "")
+                    FileText = FileText.Replace(vbCr, "").Replace(vbLf, "")
 
                 End If
                 If CBcomma.Checked = True Then
-                    sCSVData = sCSVData.Replace(",", "。").Replace("、", "。").Replace("，", "。")
+                    FileText = FileText.Replace(",", "。").Replace("、", "。").Replace("，", "。")
                 End If
                 If CBcolon.Checked = True Then
-                    sCSVData = sCSVData.Replace(":", "。").Replace(";", "。").Replace("：", "。").Replace("；", "。")
+                    FileText = FileText.Replace(":", "。").Replace(";", "。").Replace("：", "。").Replace("；", "。")
                 End If
 
-                If CBetc.Checked = True Then sCSVData = sCSVData.Replace(TBspliter.Text, "。")
+                If CBetc.Checked = True Then FileText = FileText.Replace(TBspliter.Text, "。")
 
                 If CBspliter_file.Checked = True Then
                     Dim spliter As String
 
                     For Each spliter In LBspliter.Items
-                        sCSVData = sCSVData.Replace(spliter, "。")
+                        FileText = FileText.Replace(spliter, "。")
                     Next spliter
                 End If
 
                 If CBreplace.Checked = True Then
-                    sCSVData = System.Text.RegularExpressions.Regex.Replace(sCSVData, TBreplace1.Text, TBreplace2.Text)
+                    FileText = System.Text.RegularExpressions.Regex.Replace(FileText, TBreplace1.Text, TBreplace2.Text)
                 End If
 
                 If CBreplace_file.Checked = True Then
@@ -381,11 +378,11 @@ Public Class Form1
                     Dim SplitRep As String()
                     For Each RepString In LBreplace.Items
                         SplitRep = Split(RepString, "->")
-                        sCSVData = sCSVData.Replace(SplitRep(0), SplitRep(1))
+                        FileText = FileText.Replace(SplitRep(0), SplitRep(1))
                     Next RepString
                 End If
                 If CBquote.Checked = True Then
-                    sCSVData = System.Text.RegularExpressions.Regex.Replace(sCSVData, "(「.*?」|『.*?』|"".*?"")", "。")
+                    FileText = System.Text.RegularExpressions.Regex.Replace(FileText, "(「.*?」|『.*?』|"".*?"")", "。")
                 End If
                 Application.DoEvents()
 
@@ -395,16 +392,16 @@ Public Class Form1
                 End If
 
 
-                sCSVData = sCSVData.Replace("【#小数点#】", ".")
-                sCSVData = sCSVData.Replace("【#桁表示#】", ",")
+                FileText = FileText.Replace("【#小数点#】", ".")
+                FileText = FileText.Replace("【#桁表示#】", ",")
 
                 Dim TextSplit As String()
-                Dim cc As String
+                Dim sentence As String
 
-                TextSplit = Split(sCSVData, "。")
+                TextSplit = Split(FileText, "。")
 
 
-                For Each cc In TextSplit
+                For Each sentence In TextSplit
 
                     ProgressBar2.Minimum = 0
                     ProgressBar2.Maximum = TextSplit.Length
@@ -415,27 +412,27 @@ Public Class Form1
                     Else
                     End If
 
-                    If cc = "" Or Regex.IsMatch(cc, "^[\s\t0-9]+$") = True Then
+                    If sentence = "" Or Regex.IsMatch(sentence, "^[\s\t0-9]+$") = True Then
                         loopcount = loopcount + 1
                         ProgressBar2.Value = loopcount
                     Else
 
                         If RbtnExact.Checked = True Then
 
-                            If Regex.IsMatch(cc, "^[\x20-\x7E]+$") = True And cc.Split(CChar(" ")).Length > 31 Then
+                            If Regex.IsMatch(sentence, "^[\x20-\x7E]+$") = True And sentence.Split(CChar(" ")).Length > 31 Then
                                 '英語で単語数が30を超えている場合
-                                ResultTable.Append("<tr><td>" & r + 1 & "</td><td>" & System.Web.HttpUtility.HtmlEncode(cc) & "</td><td>単語数が多すぎるため分析できませんでした。30語が上限です。ファイル中であらかじめ「,」などで区切りを入れれば分析できる可能性があります。</td><td>現在の単語数：" & cc.Split(CChar(" ")).Length - 1 & "</td></tr>")
+                                ResultTable.Append("<tr><td>" & r + 1 & "</td><td>" & System.Web.HttpUtility.HtmlEncode(sentence) & "</td><td>単語数が多すぎるため分析できませんでした。30語が上限です。ファイル中であらかじめ「,」などで区切りを入れれば分析できる可能性があります。</td><td>現在の単語数：" & sentence.Split(CChar(" ")).Length - 1 & "</td></tr>")
 
-                            ElseIf Regex.IsMatch(cc, "^[\x20-\x7E]+$") = False And cc.Length > 80 Then
+                            ElseIf Regex.IsMatch(sentence, "^[\x20-\x7E]+$") = False And sentence.Length > 80 Then
                                 '日本語で文字数が80を超えている場合
-                                ResultTable.Append("<tr><td>" & r + 1 & "</td><td>" & System.Web.HttpUtility.HtmlEncode(cc) & "</td><td>文字数が長すぎるため分析できませんでした。80文字が上限です。ファイル中であらかじめ「、」などで区切りを入れれば分析できる可能性があります。</td><td>現在の文字数：" & cc.Length & "</td></tr>")
+                                ResultTable.Append("<tr><td>" & r + 1 & "</td><td>" & System.Web.HttpUtility.HtmlEncode(sentence) & "</td><td>文字数が長すぎるため分析できませんでした。80文字が上限です。ファイル中であらかじめ「、」などで区切りを入れれば分析できる可能性があります。</td><td>現在の文字数：" & sentence.Length & "</td></tr>")
 
-                            ElseIf Regex.IsMatch(cc, "^[\x20-\x7E]+$") = True And cc.Split(CChar(" ")).Length < TBmin.Text Then
+                            ElseIf Regex.IsMatch(sentence, "^[\x20-\x7E]+$") = True And sentence.Split(CChar(" ")).Length < TBmin.Text Then
                                 '英語で単語数すくなすぎる場合
-                                ResultTable.Append("<tr><td>" & r + 1 & "</td><td>" & System.Web.HttpUtility.HtmlEncode(cc) & "</td><td>単語数が少なすぎるため、分析対象から除外しました。</td><td>現在の単語数：" & cc.Split(CChar(" ")).Length - 1 & "</td></tr>")
-                            ElseIf Regex.IsMatch(cc, "^[\x20-\x7E]+$") = False And cc.Length <= TBmin.Text Then
+                                ResultTable.Append("<tr><td>" & r + 1 & "</td><td>" & System.Web.HttpUtility.HtmlEncode(sentence) & "</td><td>単語数が少なすぎるため、分析対象から除外しました。</td><td>現在の単語数：" & sentence.Split(CChar(" ")).Length - 1 & "</td></tr>")
+                            ElseIf Regex.IsMatch(sentence, "^[\x20-\x7E]+$") = False And sentence.Length <= TBmin.Text Then
                                 '日本語で文字数が少なすぎる場合
-                                ResultTable.Append("<tr><td>" & r + 1 & "</td><td>" & System.Web.HttpUtility.HtmlEncode(cc) & "</td><td>文字列が短いため、分析対象から除外しました。</td><td>現在の文字数：" & cc.Length & "</td></tr>")
+                                ResultTable.Append("<tr><td>" & r + 1 & "</td><td>" & System.Web.HttpUtility.HtmlEncode(sentence) & "</td><td>文字列が短いため、分析対象から除外しました。</td><td>現在の文字数：" & sentence.Length & "</td></tr>")
                             Else
                                 Dim SearchUrl As String = ""
                                 Dim ResultStart As String = ""
@@ -445,17 +442,17 @@ Public Class Form1
                                 If CB_engine.Text = "yahoo" Then
                                     ResultStart = "約<span class=""bo"">"
                                     ResultEnd = "</span>件"
-                                    SearchUrl = "https://search.yahoo.co.jp/search?p=%22" & System.Web.HttpUtility.UrlEncode(Trim(cc)) & "%22"
+                                    SearchUrl = "https://search.yahoo.co.jp/search?p=%22" & System.Web.HttpUtility.UrlEncode(Trim(sentence)) & "%22"
                                     NohitString = "に一致するウェブページは見つかりませんでした"
                                 ElseIf CB_engine.Text = "livedoor" Then
                                     ResultStart = "<p class=""result"">検索結果 約 "
                                     ResultEnd = " 件</p>"
-                                    SearchUrl = "http://search.livedoor.com/search?q=%22" & System.Web.HttpUtility.UrlEncode(Trim(cc)) & "%22"
+                                    SearchUrl = "http://search.livedoor.com/search?q=%22" & System.Web.HttpUtility.UrlEncode(Trim(sentence)) & "%22"
                                     NohitString = "検索結果がありません"
                                 Else
                                     ResultStart = "件目 (約"
                                     ResultEnd = "件中)</span>"
-                                    SearchUrl = "http://websearch.excite.co.jp/?q=%E2%80%9D" & System.Web.HttpUtility.UrlEncode(Trim(cc)) & "%E2%80%9D"
+                                    SearchUrl = "http://websearch.excite.co.jp/?q=%E2%80%9D" & System.Web.HttpUtility.UrlEncode(Trim(sentence)) & "%E2%80%9D"
                                     NohitString = "一致する検索結果が見つかりませんでした"
                                 End If
 
@@ -484,7 +481,7 @@ Public Class Form1
 
                                 If MainBody.IndexOf(NohitString) >= 0 Then
                                     hits = 0
-                                    ResultTable.Append(TableBuilder(hits, SearchUrl, cc, r))
+                                    ResultTable.Append(TableBuilder(hits, SearchUrl, sentence, r))
                                     okcount = okcount + 1
                                     LbSafe.Text = "OK:" & okcount
                                 Else
@@ -492,10 +489,10 @@ Public Class Form1
 
 
                                     If hits > TBFreq.Text Then
-                                        ResultTable.Append(TableBuilder(hits, SearchUrl, cc, r))
+                                        ResultTable.Append(TableBuilder(hits, SearchUrl, sentence, r))
 
                                     Else
-                                        ResultTable.Append(TableBuilder(hits, SearchUrl, cc, r))
+                                        ResultTable.Append(TableBuilder(hits, SearchUrl, sentence, r))
                                         outcount = outcount + 1
                                         LbOut.Text = "Out:" & outcount
 
@@ -507,22 +504,22 @@ Public Class Form1
                             loopcount = loopcount + 1
                             ProgressBar2.Value = loopcount
                         Else
-                            Dim FileArray() As Object
-                            FileArray = Split(cc, " ")
+                            Dim Words() As Object
+                            Words = Split(sentence, " ")
 
-                            Dim FreqInt As Integer
-                            If Regex.IsMatch(cc, "^[\x20-\x7E]+$") = True Then
-                                FreqInt = FileArray.Length
+                            Dim SentenceLength As Integer
+                            If Regex.IsMatch(sentence, "^[\x20-\x7E]+$") = True Then
+                                SentenceLength = Words.Length
                             Else
-                                FreqInt = cc.Length
+                                SentenceLength = sentence.Length
                             End If
 
-                            If SentenceFiles.exists(cc) AndAlso SentenceFiles.Item(cc).contains(FullPaths(count)) = False And FreqInt >= TBmin.Text Then
+                            If SentenceFiles.exists(sentence) AndAlso SentenceFiles.Item(sentence).contains(FullPaths(count)) = False And SentenceLength >= TBmin.Text Then
 
 
-                                SentenceFiles.Item(cc) = SentenceFiles.Item(cc) & "<a href=""file:///" & FullPaths(count) & """ target=""_blank"">" & FileNames(count) & "</a>, "
-                            ElseIf FreqInt >= TBmin.Text Then
-                                SentenceFiles.Add(cc, "<a href=""file:///" & FullPaths(count) & """ target=""_blank"">" & FileNames(count) & "</a>, ")
+                                SentenceFiles.Item(sentence) = SentenceFiles.Item(sentence) & "<a href=""file:///" & FullPaths(count) & """ target=""_blank"">" & FileNames(count) & "</a>, "
+                            ElseIf SentenceLength >= TBmin.Text Then
+                                SentenceFiles.Add(sentence, "<a href=""file:///" & FullPaths(count) & """ target=""_blank"">" & FileNames(count) & "</a>, ")
                             End If
                             loopcount = loopcount + 1
                             ProgressBar2.Value = loopcount
@@ -531,7 +528,7 @@ Public Class Form1
                     End If
 
                     r = r + 1
-                Next cc
+                Next sentence
 
                 If RbtnExact.Checked = True Then
 
