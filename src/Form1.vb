@@ -251,8 +251,6 @@ Public Class Form1
 
             Dim resourcepath As String = Environment.CurrentDirectory & "\html\"
             If Directory.Exists(Environment.CurrentDirectory & "\txt\") = False Then Directory.CreateDirectory(Environment.CurrentDirectory & "\txt\")
-
-            resourcepath = Environment.CurrentDirectory & "\html\"
             Dim txtpath As String = Environment.CurrentDirectory & "\txt\"
 
 
@@ -388,7 +386,6 @@ Public Class Form1
 
                 If canceled = True Or SearchFailed = True Then
                     Exit For
-                Else
                 End If
 
 
@@ -409,7 +406,6 @@ Public Class Form1
                     If canceled = True Then
                         MessageBox.Show(Me, "処理を中止しました。")
                         Exit For
-                    Else
                     End If
 
                     If sentence = "" Or Regex.IsMatch(sentence, "^[\s\t0-9]+$") = True Then
@@ -499,7 +495,7 @@ Public Class Form1
                                     End If
                                 End If
 
-                                Wait(Convert.ToInt64(WaitSpan.Value * 1000))
+                                Wait(WaitSpan.Value * 1000)
                             End If
                             loopcount = loopcount + 1
                             ProgressBar2.Value = loopcount
@@ -547,8 +543,6 @@ Public Class Form1
 
                     OKCounts(count) = okcount
                     OutCounts(count) = outcount
-                Else
-
                 End If
                 count = count + 1
 
@@ -658,7 +652,6 @@ Public Class Form1
         BtnReplace.Enabled = True
         BtnSpliterClear.Enabled = True
         BtnReplaceClear.Enabled = True
-        BtnExe.Enabled = True
         BtnExe.Enabled = True
         BtnClear.Enabled = True
         BtnDel.Enabled = True
