@@ -17,6 +17,14 @@ Friend Module Helpers
         Return form
     End Function
 
+    ' Form1 started under this name, with UTF-8 chosen and these files (a name, then its text) dropped on it.
+    Friend Function StartedWith(ByVal name As String, ByVal ParamArray namesAndTexts As String()) As Form1
+        Dim form As Form1 = Started(name)
+        form.RBtnUtf8.Checked = True
+        Dropped(form, Written(Encoding.UTF8, namesAndTexts))
+        Return form
+    End Function
+
     ' Writes each file (a name, then its text) into a new folder; gives their paths.
     Friend Function Written(ByVal encoding As Text.Encoding, ByVal ParamArray namesAndTexts As String()) As String()
         Dim folder As String = NewFolder()

@@ -39,9 +39,7 @@ Public Class JobTests
     <Fact>
     Public Sub WebSearchCountsEachSentenceOnTheEngineAndWaitsBetween()
         Searching("前書き。" & Cat & "。", Cat & "と書いてある", "関係のない頁")
-        Dim form As Form1 = Started("web")
-        form.RBtnUtf8.Checked = True
-        Dropped(form, Written(Encoding.UTF8, "report.txt", Cat & "。" & Nowhere & "。", "page.html", "<html><body><p>" & Cat & "。</p></body></html>"))
+        Dim form As Form1 = StartedWith("web", "report.txt", Cat & "。" & Nowhere & "。", "page.html", "<html><body><p>" & Cat & "。</p></body></html>")
         Dim clock = Diagnostics.Stopwatch.StartNew()
         Assert.Empty(Run(form))
         Assert.True(clock.ElapsedMilliseconds >= 3 * 500, "④待機時間 between the 3 searches")
@@ -57,9 +55,7 @@ Public Class JobTests
 
         ' An answer with no count (a changed page, a captcha) stops the whole run with one message and counts nothing.
         Answering("<html><body>確認のため画像の文字を入力してください</body></html>")
-        form = Started("nocount")
-        form.RBtnUtf8.Checked = True
-        Dropped(form, Written(Encoding.UTF8, "a.txt", Cat & "。", "b.txt", Cat & "。"))
+        form = StartedWith("nocount", "a.txt", Cat & "。", "b.txt", Cat & "。")
         Assert.Equal({"検索エンジンから結果を取得できません。時間をおいて実行するか「設定」タブから検索エンジンを変更してください。"}, Run(form))
         Assert.Equal("", Row(Page("nocount_0.html"), Cat))
         Assert.False(File.Exists(Path.Combine(ProgramFolder, "html", "nocount_1.html")))
@@ -129,11 +125,9 @@ Public Class JobTests
     <Fact>
     Public Sub CancelStopsARunningAnalysis()
         Searching(Cat)
-        Dim form As Form1 = Started("cancel")
-        form.RBtnUtf8.Checked = True
-        form.WaitSpan.Value = 1
         Dim sentences As String = String.Join("。", Enumerable.Range(1, 5).Select(Function(i) i & "番目の文はここにあります")) & "。"
-        Dropped(form, Written(Encoding.UTF8, "a.txt", sentences, "b.txt", sentences))
+        Dim form As Form1 = StartedWith("cancel", "a.txt", sentences, "b.txt", sentences)
+        form.WaitSpan.Value = 1
         Dim cancel As New Timer With {.Interval = 1500}
         AddHandler cancel.Tick, Sub()
                                     cancel.Stop()

@@ -7,10 +7,8 @@ Public Class RuleTests
         Const English As String = " one two three four five six seven eight nine ten eleven twelve thirteen fourteen fifteen sixteen seventeen eighteen nineteen twenty twenty-one twenty-two twenty-three twenty-four twenty-five twenty-six twenty-seven twenty-eight twenty-nine thirty thirty-one"
         Dim longSentence As New String("長"c, 81)
         Searching(Enumerable.Repeat(Common, 1000).Concat({Once}).ToArray())
-        Dim form As Form1 = Started("colours")
-        form.RBtnUtf8.Checked = True
+        Dim form As Form1 = StartedWith("colours", "a.txt", String.Join("。", Common, Once, Nowhere, "短い文", longSentence, English) & "。")
         form.TBFreq.Text = "100"
-        Dropped(form, Written(Encoding.UTF8, "a.txt", String.Join("。", Common, Once, Nowhere, "短い文", longSentence, English) & "。"))
         Run(form)
         Dim report As String = Page("colours_0.html")
         Assert.Matches("bgcolor=""#FFFFFF"".*（汎用的な表現）</td><td>1000</td>", Row(report, Common))
@@ -26,9 +24,7 @@ Public Class RuleTests
     <Fact>
     Public Sub SummaryGivesDoubtfulOkAndPercentAndReddensFilesPastTheThreshold()
         Searching(Cat)
-        Dim form As Form1 = Started("summary")
-        form.RBtnUtf8.Checked = True
-        Dropped(form, Written(Encoding.UTF8, "doubtful.txt", Cat & "。" & Nowhere & "。", "clean.txt", Nowhere & "。まったく別の文もあります。"))
+        Dim form As Form1 = StartedWith("summary", "doubtful.txt", Cat & "。" & Nowhere & "。", "clean.txt", Nowhere & "。まったく別の文もあります。")
         Run(form)
         Dim rows = Regex.Matches(Page("summaryresult.html"), "<tr bgcolor=.*?</tr>")
         Assert.Matches("^<tr bgcolor=""#f5b1aa""><td>1</td>.*doubtful\.txt.*<td>1</td><td>1</td><td>50</td></tr>$", rows(0).Value)
@@ -39,10 +35,8 @@ Public Class RuleTests
     Public Sub EachEngineGivesTheSameCounts()
         Searching(Cat, "また" & Cat)
         For Each engine As String In {"yahoo", "livedoor", "excite"}
-            Dim form As Form1 = Started(engine)
-            form.RBtnUtf8.Checked = True
+            Dim form As Form1 = StartedWith(engine, "a.txt", Cat & "。" & Nowhere & "。")
             form.CB_engine.Text = engine
-            Dropped(form, Written(Encoding.UTF8, "a.txt", Cat & "。" & Nowhere & "。"))
             Run(form)
             Dim report As String = Page(engine & "_0.html")
             Assert.Contains("使用エンジン：" & engine, report)
